@@ -1,0 +1,53 @@
+Imports System.Net.Mail
+Imports System.Net
+Imports System.Windows.Forms
+Imports System.ComponentModel
+''' <summary>
+''' Mail system base on smtp
+''' </summary>
+Public Class SMTP
+    Implements IMailing
+    ''' <summary>
+    ''' Shared, so all instances see one flag. Only SendCompletedCallback sets it to True.
+    ''' </summary>
+    Private Shared _mailSent As Boolean
+    Public Property MailSent() As String
+        Get
+            Return _mailSent
+        End Get
+        Set(ByVal value As String)
+            _mailSent = value
+        End Set
+    End Property
+
+    Public Function Mail(ByVal addr As String, ByVal content As String) As Boolean Implements IMailing.Mail
+        Dim Smtp_Server As New SmtpClient
+        Dim t_e_mail As New MailMessage
+
+
+        'Below is my settings about mail system
+        Smtp_Server.UseDefaultCredentials = False
+        Smtp_Server.Credentials = New Net.NetworkCredential("sender@mail.example", "YOUR_SMTP_PASSWORD")
+        Smtp_Server.Port = 25
+        Smtp_Server.EnableSsl = False
+        Smtp_Server.Host = "smtp.126.com"
+
+        t_e_mail = New MailMessage()
+        t_e_mail.From = New MailAddress("sender@mail.example")
+        ' Throws on an empty or malformed address. A comma-separated list adds several recipients.
+        t_e_mail.To.Add(addr)
+        t_e_mail.Subject = "Viking"
+        t_e_mail.IsBodyHtml = False
+        t_e_mail.Body = content
+        ' Send blocks until the server accepts the message and throws on failure, so this method
+        ' never returns False.
+        Smtp_Server.Send(t_e_mail)
+        Smtp_Server.Dispose()
+        MessageBox.Show("I have smtp a letter to " & addr & "!" & vbNewLine)
+        Return True
+    End Function
+
+    Private Shared Sub SendCompletedCallback(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
+        _mailSent = True
+    End Sub
+End Class
