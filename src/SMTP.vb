@@ -28,9 +28,9 @@ Public Class SMTP
         'Below is my settings about mail system
         Smtp_Server.UseDefaultCredentials = False
         Smtp_Server.Credentials = New Net.NetworkCredential("sender@mail.example", "YOUR_SMTP_PASSWORD")
-        Smtp_Server.Port = 25
+        Smtp_Server.Port = My.Settings.SmtpPort
         Smtp_Server.EnableSsl = False
-        Smtp_Server.Host = "smtp.126.com"
+        Smtp_Server.Host = My.Settings.SmtpHost
 
         t_e_mail = New MailMessage()
         t_e_mail.From = New MailAddress("sender@mail.example")

@@ -1,10 +1,10 @@
+Imports System.Configuration
 Imports System.IO
 
 ''' <summary>
-''' The tabs that keep and read the Viking database, each from an empty database, driven as a user
-''' drives the window.
+''' The tabs of the window, each test from an empty database, driven as a user drives them.
 ''' </summary>
-Public Class DataTests
+Public Class TabTests
     Implements IDisposable
     Private ReadOnly form As New Frm_main()
     Private ReadOnly dp As New DataOperations("Viking.accdb")
@@ -23,6 +23,45 @@ Public Class DataTests
         dp.Exec_sql(New Customer("Ann", "Miss.", "2 Low Rd", "ann@mail.example", "a teapot").Add())
         dp.Exec_sql(New Template("thanks", "Dear <%sal%> <%name%>, thank you for <%pur%>.").Add())
     End Sub
+
+    Private Sub GenerateBothLetters()
+        AddCustomersAndTemplate()
+        form.tc_main.SelectedTab = form.Tp_gen
+        Click(form.btn_gen_reflush)
+        form.Lb_gen_cus.SetSelected(0, True)
+        form.Lb_gen_cus.SetSelected(1, True)
+        Click(form.Btn_Gen)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action beside the mail server that the README starts, at the host and port of the
+    ''' settings in stubs/App.config, and gives back what the server printed. Mono reads no config
+    ''' file for the settings of an assembly that a test host loads, so they are copied in here.
+    ''' </summary>
+    Private Function MailServerOutput(action As Action) As String
+        Dim section = CType(ConfigurationManager.GetSection("applicationSettings/Viking.My.MySettings"), ClientSettingsSection)
+        Dim settings = Global.Viking.My.MySettings.Default
+        For Each setting As SettingElement In section.Settings
+            settings(setting.Name) = Convert.ChangeType(setting.Value.ValueXml.InnerText, settings.Properties(setting.Name).PropertyType)
+        Next
+        Dim host = settings.SmtpHost, port = settings.SmtpPort
+        Dim start As New ProcessStartInfo("/usr/bin/python3", $"-u -m aiosmtpd -n -l {host}:{port}") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        Using server = Process.Start(start)
+            For tries = 1 To 100
+                Try
+                    Using New Net.Sockets.TcpClient(host, port)
+                    End Using
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
+            action()
+            server.Kill()
+            Return server.StandardOutput.ReadToEnd()
+        End Using
+    End Function
 
     <Fact>
     Public Sub CustomersAreAddedOnceWithTheirSalutation()
@@ -74,13 +113,7 @@ Public Class DataTests
 
     <Fact>
     Public Sub ViewAndMonitorListEveryLetter()
-        AddCustomersAndTemplate()
-        form.tc_main.SelectedTab = form.Tp_gen
-        Click(form.btn_gen_reflush)
-        form.Lb_gen_cus.SetSelected(0, True)
-        form.Lb_gen_cus.SetSelected(1, True)
-        Click(form.Btn_Gen)
-
+        GenerateBothLetters()
         form.tc_main.SelectedTab = form.Tp_view
         Click(form.Btn_vl_rl)
         Assert.Equal({"Bob/bob@mail.example", "Ann/ann@mail.example"}, form.Cb_vl_ltt.Items.Cast(Of String)())
@@ -89,6 +122,38 @@ Public Class DataTests
         form.tc_main.SelectedTab = form.Tp_monit
         Click(form.Btn_ml_reflush)
         Assert.Equal({"Bob/bob@mail.example| Sent Status :False", "Ann/ann@mail.example| Sent Status :False"}, form.lb_ml_ltt.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
+    Public Sub SmtpMailsTheChosenLettersToTheirCustomersAndMarksThemSent()
+        GenerateBothLetters()
+        form.tc_main.SelectedTab = form.Tp_send
+        Click(form.Btn_sl_reflush)
+        Assert.Equal({"Bob/bob@mail.example", "Ann/ann@mail.example"}, form.Lb_sl_ltt.Items.Cast(Of String)())
+        form.Lb_sl_ltt.SetSelected(1, True)
+        Dim boxes As List(Of String) = Nothing
+        Dim output = MailServerOutput(Sub() boxes = Click(form.Btn_sl_send))
+        Assert.Equal({"I have smtp a letter to bob@mail.example!" & vbNewLine, "I have smtp a letter to ann@mail.example!" & vbNewLine}, boxes)
+        Assert.Matches("To: bob@mail.example\n(.+\n)*\nDear Mr. Bob, thank you for a kettle.\n[\s\S]*" &
+                       "To: ann@mail.example\n(.+\n)*\nDear Miss. Ann, thank you for a teapot.\n", output)
+
+        Click(form.Btn_sl_reflush)
+        Assert.Empty(form.Lb_sl_ltt.Items)
+        form.tc_main.SelectedTab = form.Tp_monit
+        Click(form.Btn_ml_reflush)
+        Assert.Equal({"Bob/bob@mail.example| Sent Status :True", "Ann/ann@mail.example| Sent Status :True"}, form.lb_ml_ltt.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
+    Public Sub PostSendsTheChosenLetterToNameAndAddress()
+        GenerateBothLetters()
+        form.tc_main.SelectedTab = form.Tp_send
+        Click(form.Btn_sl_reflush)
+        form.Rb_sl_ps.Checked = True
+        Assert.Equal({"I have post a letter to Bob;1 High St!" & vbNewLine}, Click(form.Btn_sl_send))
+
+        Click(form.Btn_sl_reflush)
+        Assert.Equal({"Ann/ann@mail.example"}, form.Lb_sl_ltt.Items.Cast(Of String)())
     End Sub
 
     <Fact>
