@@ -1,12 +1,12 @@
 Public Class StartTests
     <Fact>
-    Public Sub MainFormOpensWithItsTabsAndStartingTemplate()
+    Public Sub MainFormOpensWithItsTabsStartingTemplateAndInformation()
         Using form As New Frm_main()
             form.Show()
-            Dim tabs = CType(form.Controls("tc_main"), TabControl)
             Assert.Equal({"Customers", "Templates", "Generate letters", "View letters", "Send letters", "Monitor letters", "Information"},
-                         tabs.TabPages.Cast(Of TabPage)().Select(Function(page) page.Text))
-            Assert.True(New Template("start", form.Controls.Find("rtb_temp", True)(0).Text).Check())
+                         form.tc_main.TabPages.Cast(Of TabPage)().Select(Function(page) page.Text))
+            Assert.True(New Template("start", form.rtb_temp.Text).Check())
+            Assert.StartsWith("Viking" & vbCrLf & "Support: support@mail.example", form.Txt_info.Text)
         End Using
     End Sub
 End Class
