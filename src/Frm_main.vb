@@ -184,8 +184,12 @@ Public Class Frm_main
                     cm = New SMTP()
                     tc = New Field(customer)
                 End If
-                letter.Send(cm, tc)
-                dp.Exec_sql(letter.UpdateStatus(True))
+                Try
+                    letter.Send(cm, tc)
+                    dp.Exec_sql(letter.UpdateStatus(True))
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                End Try
             Next
             Btn_sl_send.Enabled = False
         End If

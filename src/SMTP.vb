@@ -27,9 +27,9 @@ Public Class SMTP
 
         'Below is my settings about mail system
         Smtp_Server.UseDefaultCredentials = False
-        Smtp_Server.Credentials = New Net.NetworkCredential("sender@mail.example", "YOUR_SMTP_PASSWORD")
+        Smtp_Server.Credentials = New Net.NetworkCredential("sender@mail.example", My.Settings.SmtpPassword)
         Smtp_Server.Port = My.Settings.SmtpPort
-        Smtp_Server.EnableSsl = False
+        Smtp_Server.EnableSsl = My.Settings.SmtpEnableSsl
         Smtp_Server.Host = My.Settings.SmtpHost
 
         t_e_mail = New MailMessage()

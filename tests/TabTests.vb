@@ -145,6 +145,23 @@ Public Class TabTests
     End Sub
 
     <Fact>
+    Public Sub SmtpWithSslAsByDefaultShowsTheErrorOfAServerWithoutTlsAndKeepsTheLetterUnsent()
+        GenerateBothLetters()
+        form.tc_main.SelectedTab = form.Tp_send
+        Click(form.Btn_sl_reflush)
+        Dim boxes As List(Of String) = Nothing
+        Dim output = MailServerOutput(Sub()
+                                          Global.Viking.My.MySettings.Default("SmtpEnableSsl") = True
+                                          boxes = Click(form.Btn_sl_send)
+                                      End Sub)
+        Assert.Equal({"Server does not support secure connections."}, boxes)
+        Assert.DoesNotContain("Dear", output)
+
+        Click(form.Btn_sl_reflush)
+        Assert.Equal({"Bob/bob@mail.example", "Ann/ann@mail.example"}, form.Lb_sl_ltt.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
     Public Sub PostSendsTheChosenLetterToNameAndAddress()
         GenerateBothLetters()
         form.tc_main.SelectedTab = form.Tp_send
