@@ -41,8 +41,12 @@ Public Class SMTP
         t_e_mail.Body = content
         ' Send blocks until the server accepts the message and throws on failure, so this method
         ' never returns False.
-        Smtp_Server.Send(t_e_mail)
-        Smtp_Server.Dispose()
+        Try
+            Smtp_Server.Send(t_e_mail)
+        Finally
+            Smtp_Server.Dispose()
+            t_e_mail.Dispose()
+        End Try
         MessageBox.Show("I have smtp a letter to " & addr & "!" & vbNewLine)
         Return True
     End Function
