@@ -84,6 +84,6 @@ Public Class Customer
         Return "select * from " + TABLE_NAME + ";"
     End Function
     Public Function SearchByName() As String
-        Return "select top 1 * from " + TABLE_NAME + " where tempname='" + SqlText(Me.Name) + "';"
+        Return "select top 1 * from " + TABLE_NAME + " where name='" + SqlText(Me.Name) + "';"
     End Function
 End Class
