@@ -57,8 +57,11 @@ Public Class TabTests
                     Threading.Thread.Sleep(100)
                 End Try
             Next
-            action()
-            server.Kill()
+            Try
+                action()
+            Finally
+                server.Kill()
+            End Try
             Return server.StandardOutput.ReadToEnd()
         End Using
     End Function
