@@ -11,11 +11,11 @@ Public Class SMTP
     ''' Shared, so all instances see one flag. Only SendCompletedCallback sets it to True.
     ''' </summary>
     Private Shared _mailSent As Boolean
-    Public Property MailSent() As String
+    Public Property MailSent() As Boolean
         Get
             Return _mailSent
         End Get
-        Set(ByVal value As String)
+        Set(ByVal value As Boolean)
             _mailSent = value
         End Set
     End Property
@@ -32,7 +32,6 @@ Public Class SMTP
         Smtp_Server.EnableSsl = My.Settings.SmtpEnableSsl
         Smtp_Server.Host = My.Settings.SmtpHost
 
-        t_e_mail = New MailMessage()
         t_e_mail.From = New MailAddress("sender@mail.example")
         ' Throws on an empty or malformed address. A comma-separated list adds several recipients.
         t_e_mail.To.Add(addr)
