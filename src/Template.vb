@@ -53,7 +53,7 @@ Public Class Template
     ''' </returns>
     Public Function Add() As String
         ' md5Hash holds only hex digits, so it is not escaped.
-        Dim Sql As String = "INSERT INTO " & TABLE_NAME & "
+        Return "INSERT INTO " & TABLE_NAME & "
                     (
                         tempname,
                         content,
@@ -61,7 +61,6 @@ Public Class Template
                     )  
                     VALUES 
                     ('" & SqlText(name) & "','" & SqlText(content) & "','" & md5Hash & "');"
-        Return Sql
     End Function
 
 
