@@ -82,7 +82,7 @@ Public Class Frm_main
     Private Sub Btn_gen_reflush_Click(sender As Object, e As EventArgs) Handles btn_gen_reflush.Click
         Dim dp As New DataOperations("Viking.accdb")
         Dim customer As New Customer()
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Lb_gen_cus.Items.Clear()
         dt = dp.Exec_sql(customer.GetAll())
         If (dt.Rows.Count > 0) Then
@@ -124,7 +124,7 @@ Public Class Frm_main
     Private Sub Btn_vl_rl_Click(sender As Object, e As EventArgs) Handles Btn_vl_rl.Click
         Dim dp As New DataOperations("Viking.accdb")
         Dim letter As New Letter()
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Cb_vl_ltt.Items.Clear()
         Rtb_vl_ltt.Text = ""
         dt = dp.Exec_sql(letter.GetAll())
@@ -148,7 +148,7 @@ Public Class Frm_main
     Private Sub Btn_sl_reflush_Click(sender As Object, e As EventArgs) Handles Btn_sl_reflush.Click
         Dim dp As New DataOperations("Viking.accdb")
         Dim letter As New Letter()
-        Dim dt As New DataTable
+        Dim dt As DataTable
         Lb_sl_ltt.Items.Clear()
         dt = dp.Exec_sql(letter.GetAllUnsent())
         If (dt.Rows.Count > 0) Then
@@ -198,7 +198,7 @@ Public Class Frm_main
     Private Sub Btn_ml_reflush_Click(sender As Object, e As EventArgs) Handles Btn_ml_reflush.Click
         Dim dp As New DataOperations("Viking.accdb")
         Dim letter As New Letter()
-        Dim dt As New DataTable
+        Dim dt As DataTable
         lb_ml_ltt.Items.Clear()
         dt = dp.Exec_sql(letter.GetAll())
         If (dt.Rows.Count > 0) Then
