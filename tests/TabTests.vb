@@ -79,7 +79,7 @@ Public Class TabTests
         Assert.Equal({"Add successfully."}, Click(form.btn_cus_add))
         Assert.Equal({"Exsiting."}, Click(form.btn_cus_add))
 
-        Dim rows = New DataOperations("Viking.accdb").Exec_sql(New Customer().GetAll()).Rows.Cast(Of DataRow)()
+        Dim rows = dp.Exec_sql(New Customer().GetAll()).Rows.Cast(Of DataRow)()
         Assert.Equal({"Bob Mr. a kettle", "Ann Miss. a kettle"}, rows.Select(Function(r) $"{r("name")} {r("sal")} {r("pur")}"))
     End Sub
 
